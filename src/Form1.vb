@@ -55,7 +55,7 @@ Public Class Form1
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
         Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, moviename As MySqlDataReader
 
-        dbconnect = New MySqlConnection("server=203.0.113.10;Port=3306; user id = dbuser; password = YOUR_PASSWORD; database = music")
+        dbconnect = New MySqlConnection(My.Settings.ConnectionString)
         cmdList.Connection = dbconnect
 
         ' DISTINCT is needed because the table has one row per track, so each film would otherwise
@@ -90,7 +90,7 @@ Public Class Form1
 
         Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, moviename As MySqlDataReader
 
-        dbconnect = New MySqlConnection("server=203.0.113.10;Port=3306; user id = dbuser; password = YOUR_PASSWORD; database = music")
+        dbconnect = New MySqlConnection(My.Settings.ConnectionString)
         cmdList.Connection = dbconnect
 
         cmdList.CommandText = "SELECT DISTINCT TRACKNAME FROM musicdb WHERE MOVIENAME=@movie"
@@ -120,7 +120,7 @@ Public Class Form1
 
         Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, url As MySqlDataReader
 
-        dbconnect = New MySqlConnection("server=203.0.113.10;Port=3306; user id = dbuser; password = YOUR_PASSWORD; database = music")
+        dbconnect = New MySqlConnection(My.Settings.ConnectionString)
         cmdList.Connection = dbconnect
 
         ' The lookup is by track name alone. When rows share a name, each row overwrites the URL
@@ -148,7 +148,7 @@ Public Class Form1
         Try
             Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, url As MySqlDataReader
 
-            dbconnect = New MySqlConnection("server=203.0.113.10;Port=3306; user id = dbuser; password = YOUR_PASSWORD; database = music")
+            dbconnect = New MySqlConnection(My.Settings.ConnectionString)
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT DISTINCT URL FROM musicdb WHERE TRACKNAME=@track"
@@ -236,7 +236,7 @@ Public Class Form1
         Try
             Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, url As MySqlDataReader
 
-            dbconnect = New MySqlConnection("server=203.0.113.10;Port=3306; user id = dbuser; password = YOUR_PASSWORD; database = music")
+            dbconnect = New MySqlConnection(My.Settings.ConnectionString)
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT DISTINCT URL FROM musicdb WHERE TRACKNAME=@track"
@@ -302,7 +302,7 @@ Public Class Form1
     Private Sub BackgroundWorker4_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
         Try
             Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, last As MySqlDataReader
-            dbconnect = New MySqlConnection("server=203.0.113.10;Port=3306; user id = dbuser; password = YOUR_PASSWORD; database = music")
+            dbconnect = New MySqlConnection(My.Settings.ConnectionString)
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT DA FROM musicdb WHERE DA IN ( SELECT MAX(ID) FROM musicdb GROUP BY ID)"
@@ -336,7 +336,7 @@ Public Class Form1
         Try
 
             Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, poster As MySqlDataReader
-            dbconnect = New MySqlConnection("server=203.0.113.10;Port=3306; user id = dbuser; password = YOUR_PASSWORD; database = music")
+            dbconnect = New MySqlConnection(My.Settings.ConnectionString)
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT * FROM musicdb WHERE MOVIENAME=@movie"

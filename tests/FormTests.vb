@@ -1,0 +1,92 @@
+Imports System.Drawing
+Imports System.Reflection
+Imports MySql.Data.MySqlClient
+
+' Each test runs Form1 as the program creates it (My.Forms.Form1, the main form of My.Application),
+' on rows of its own in the music_test database.
+Public Class FormTests
+    Implements IDisposable
+
+    Private Shared ReadOnly Settings As DBollybox.My.MySettings = DBollybox.My.MySettings.Default
+    Private Shared ReadOnly TestDatabase As String = Settings.ConnectionString.Replace("database = music", "database = music_test")
+    Private ReadOnly boxes As New Concurrent.ConcurrentQueue(Of String)
+    Private ReadOnly boxCloser As New Threading.Timer(AddressOf CloseMessageBoxes, Nothing, 0, 50)
+
+    Public Sub New()
+        Settings("ConnectionString") = TestDatabase
+        Sql("DELETE FROM musicdb")
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        DBollybox.My.MyProject.Forms.Form1.Close()
+        boxCloser.Dispose()
+    End Sub
+
+    Private Shared Sub Sql(text As String, ParamArray values As Object())
+        Using connection As New MySqlConnection(TestDatabase), command As New MySqlCommand(text, connection)
+            For i = 0 To values.Length - 1
+                command.Parameters.AddWithValue("@" & i, values(i))
+            Next
+            connection.Open()
+            command.ExecuteNonQuery()
+        End Using
+    End Sub
+
+    Private Shared Sub AddTrack(movie As String, track As String, Optional url As String = "http://127.0.0.1/song.mp3", Optional poster As Byte() = Nothing)
+        Sql("INSERT INTO musicdb (MOVIENAME, TRACKNAME, URL, POSTER) VALUES (@0, @1, @2, @3)", movie, track, url, poster)
+    End Sub
+
+    ' A message box is modal, on whichever thread showed it: its text is kept and it is closed.
+    Private Sub CloseMessageBoxes(state As Object)
+        For Each box In Application.OpenForms.OfType(Of Form)().Where(Function(x) x.GetType().Name = "MessageBoxForm").ToArray()
+            boxes.Enqueue(CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box)))
+            box.BeginInvoke(New Action(AddressOf box.Close))
+        Next
+    End Sub
+
+    ' Pumps the form's messages until the condition holds or ten seconds pass.
+    Private Shared Function WaitFor(condition As Func(Of Boolean)) As Boolean
+        Dim deadline = Now.AddSeconds(10)
+        While Not condition() AndAlso Now < deadline
+            Application.DoEvents()
+            Threading.Thread.Sleep(20)
+        End While
+        Return condition()
+    End Function
+
+    Private Shared Function Idle(f As Form1) As Boolean
+        Return Not (f.BackgroundWorker1.IsBusy OrElse f.BackgroundWorker2.IsBusy OrElse f.BackgroundWorker3.IsBusy OrElse f.BackgroundWorker4.IsBusy)
+    End Function
+
+    Private Shared Function Start() As Form1
+        Dim f = DBollybox.My.MyProject.Forms.Form1
+        f.Show()
+        Assert.True(WaitFor(Function() Idle(f)))
+        Return f
+    End Function
+
+    ' A user's click on a list item: the item is selected, then the control raises the event.
+    Private Shared Sub ClickItem(list As ListBox, item As String, Optional eventMethod As String = "OnClick")
+        list.SelectedItem = item
+        GetType(Control).GetMethod(eventMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(list, {EventArgs.Empty})
+        Assert.True(WaitFor(Function() Idle(DirectCast(list.FindForm(), Form1))))
+    End Sub
+
+    Private Shared Function Items(list As ListBox) As String()
+        Return list.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub StartListsEachFilmOnceAndScrollsTheBanner()
+        AddTrack("KHILADI", "Title Song")
+        AddTrack("KHILADI", "Dance Mix")
+        AddTrack("DIL SE", "Chaiyya")
+        Dim f = Start()
+        Assert.Equal({"DIL SE", "KHILADI"}, Items(f.ListBox2))
+        Assert.Equal({"DIL SE", "KHILADI"}, Items(f.ListBox3).OrderBy(Function(n) n))
+        Assert.Empty(f.ListBox1.Items)
+        Dim x = f.LabelControl2.Left
+        Assert.True(WaitFor(Function() f.LabelControl2.Left < x))
+        Assert.Empty(boxes)
+    End Sub
+End Class
