@@ -72,6 +72,13 @@ Public Class FormTests
         Assert.True(WaitFor(Function() Idle(DirectCast(list.FindForm(), Form1))))
     End Sub
 
+    ' A user's typing: each character reaches the box as the window message WM_CHAR.
+    Private Shared Sub TypeInto(box As TextBox, text As String)
+        For Each c In text
+            GetType(TextBox).GetMethod("WndProc", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {Message.Create(box.Handle, &H102, New IntPtr(AscW(c)), IntPtr.Zero)})
+        Next
+    End Sub
+
     Private Shared Function Items(list As ListBox) As String()
         Return list.Items.Cast(Of Object)().Select(Function(i) CStr(i)).ToArray()
     End Function
@@ -88,5 +95,103 @@ Public Class FormTests
         Dim x = f.LabelControl2.Left
         Assert.True(WaitFor(Function() f.LabelControl2.Left < x))
         Assert.Empty(boxes)
+    End Sub
+
+    <Fact>
+    Public Sub LastUpdatedShowsTheDateThatTheGivenQueryReturns()
+        Sql("INSERT INTO musicdb (ID, MOVIENAME, TRACKNAME, URL, DA) VALUES (7, 'KHILADI', 'Title Song', 'u', '7'), (8, 'DIL SE', 'Chaiyya', 'u', '2026')")
+        Assert.Equal("7", Start().LabelControl4.Text)
+    End Sub
+
+    <Fact>
+    Public Sub SearchNarrowsTheFilmsCaseSensitivelyAndTakesOnlyUppercase()
+        For Each movie In {"KHILADI", "KHAMOSH", "DIL SE", "Khoon"}
+            AddTrack(movie, "Title Song")
+        Next
+        Dim f = Start()
+        f.TextEdit1.Text = "KH"
+        Assert.Equal({"KHAMOSH", "KHILADI"}, Items(f.ListBox2))
+        f.TextEdit1.Text = ""
+        Assert.Equal(4, f.ListBox2.Items.Count)
+        TypeInto(f.TextEdit1, "sSE")
+        Assert.Equal("SE", f.TextEdit1.Text)
+        Assert.Equal({"DIL SE"}, Items(f.ListBox2))
+    End Sub
+
+    <Fact>
+    Public Sub PickingAFilmListsItsTracksAndShowsItsPoster()
+        Dim poster As New IO.MemoryStream
+        Using image As New Bitmap(3, 2)
+            image.Save(poster, Imaging.ImageFormat.Png)
+        End Using
+        AddTrack("KHILADI", "Title Song", poster:=poster.ToArray())
+        AddTrack("KHILADI", "Dance Mix", poster:=poster.ToArray())
+        AddTrack("DIL SE", "Chaiyya")
+        Dim f = Start()
+        ClickItem(f.ListBox2, "DIL SE")
+        Assert.Equal({"Chaiyya"}, Items(f.ListBox1))
+        Assert.Equal(DBollybox.My.Resources.collage.Size, f.PictureBox1.Image.Size)
+        ClickItem(f.ListBox2, "KHILADI")
+        Assert.Equal({"Dance Mix", "Title Song"}, Items(f.ListBox1))
+        Assert.True(WaitFor(Function() f.PictureBox1.Image.Size = New Size(3, 2)))
+    End Sub
+
+    <Fact>
+    Public Sub DoubleClickingATrackPlaysItsUrl()
+        AddTrack("KHILADI", "Title Song", "http://127.0.0.1/title.mp3")
+        AddTrack("KHILADI", "Dance Mix", "http://127.0.0.1/dance.mp3")
+        Dim f = Start()
+        ClickItem(f.ListBox2, "KHILADI")
+        ClickItem(f.ListBox1, "Dance Mix", "OnDoubleClick")
+        Assert.Equal("http://127.0.0.1/dance.mp3", f.AxWindowsMediaPlayer1.URL)
+    End Sub
+
+    <Fact>
+    Public Sub DownloadTwoOpensOnlyWebLinks()
+        AddTrack("KHILADI", "Title Song", "http://127.0.0.1/title.mp3")
+        AddTrack("KHILADI", "Dance Mix", "ftp://127.0.0.1/dance.mp3")
+        Dim f = Start()
+        ClickItem(f.ListBox2, "KHILADI")
+        f.ListBox1.SelectedItem = "Dance Mix"
+        f.SimpleButton2.PerformClick()
+        Assert.Empty(boxes)
+        ' Mono on Linux fails Process.Start of a web link, and the button shows that error.
+        Dim expected = Assert.ThrowsAny(Of Exception)(Sub() Process.Start("http://127.0.0.1/title.mp3")).Message
+        f.ListBox1.SelectedItem = "Title Song"
+        f.SimpleButton2.PerformClick()
+        Assert.Equal(expected, Assert.Single(boxes))
+    End Sub
+
+    <Fact>
+    Public Sub RefreshClearsTheSearchAndReloadsTheFilms()
+        AddTrack("KHILADI", "Title Song")
+        Dim f = Start()
+        ClickItem(f.ListBox2, "KHILADI")
+        f.TextEdit1.Text = "KH"
+        AddTrack("DIL SE", "Chaiyya")
+        f.SimpleButton3.PerformClick()
+        Assert.True(WaitFor(Function() Idle(f) AndAlso f.ListBox2.Items.Count = 2))
+        Assert.Equal("", f.TextEdit1.Text)
+        Assert.Equal({"DIL SE", "KHILADI"}, Items(f.ListBox2))
+        Assert.Empty(f.ListBox1.Items)
+    End Sub
+
+    <Fact>
+    Public Sub UpdateCheckDownloadsTheVersionAndStaysQuietWhenItIsTheSame()
+        Dim path = Application.StartupPath & "/version.txt"
+        IO.File.Delete(path)
+        Start()
+        Assert.Equal(DBollybox.My.MyProject.Application.Info.Version.ToString, IO.File.ReadAllText(path))
+        Assert.Empty(boxes)
+    End Sub
+
+    <Fact>
+    Public Sub DatabaseErrorsAreShown()
+        Settings("ConnectionString") = TestDatabase.Replace("Port=3306", "Port=1")
+        Dim closed As New MySqlConnection(Settings.ConnectionString)
+        Dim expected = Assert.ThrowsAny(Of Exception)(Sub() closed.Open()).Message
+        Start()
+        Assert.True(WaitFor(Function() boxes.Count >= 2))
+        Assert.All(boxes, Sub(text) Assert.Equal(expected, text))
     End Sub
 End Class
