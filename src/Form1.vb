@@ -352,7 +352,9 @@ Public Class Form1
                     ' The stream is left open because Image.FromStream needs its stream for as
                     ' long as the image lives.
                     Dim MS As New IO.MemoryStream(ImageBinary)
-                    PictureBox1.Image = System.Drawing.Image.FromStream(MS)
+                    ' Set on the form's thread: this loop never stops, and an image set from the
+                    ' worker races the box's own painting.
+                    Invoke(Sub() PictureBox1.Image = System.Drawing.Image.FromStream(MS))
                 End While
                 poster.Close()
                 dbconnect.Close()

@@ -21,6 +21,14 @@ Namespace DevExpress.XtraEditors
 
     Public Class SimpleButton
         Inherits Button
+
+        ' Mono leaves out the text of a button shorter than its line and margins, so it is drawn here.
+        Protected Overrides Sub OnPaint(e As PaintEventArgs)
+            MyBase.OnPaint(e)
+            If Height < Font.Height + 10 Then
+                TextRenderer.DrawText(e.Graphics, Text, Font, ClientRectangle, ForeColor, TextFormatFlags.HorizontalCenter Or TextFormatFlags.VerticalCenter)
+            End If
+        End Sub
     End Class
 
     Public Class LabelControl
