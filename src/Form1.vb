@@ -45,8 +45,9 @@ Public Class Form1
     End Sub
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         CheckForUpdates()
-        ' Must be set before the workers start, because their DoWork handlers write to list boxes,
-        ' labels and the player directly from worker threads.
+        ' Must be set before the workers start, because their DoWork handlers write to labels, the
+        ' progress panel and the player directly from worker threads. The list boxes, which the user
+        ' types and clicks into meanwhile, are read and filled on the form's thread through Invoke.
         Control.CheckForIllegalCrossThreadCalls = False
         BackgroundWorker1.RunWorkerAsync()
         BackgroundWorker4.RunWorkerAsync()
@@ -65,15 +66,15 @@ Public Class Form1
             dbconnect.Open()
             moviename = cmdList.ExecuteReader
 
-            ListBox1.Items.Clear()
-            ListBox2.Items.Clear()
-            ListBox3.Items.Clear()
+            Invoke(Sub() ListBox1.Items.Clear())
+            Invoke(Sub() ListBox2.Items.Clear())
+            Invoke(Sub() ListBox3.Items.Clear())
 
             While moviename.Read
                 ' ListBox3 is hidden and keeps the full list that the search box filters into
                 ' ListBox2.
-                ListBox3.Items.Add(moviename.Item("MOVIENAME"))
-                ListBox2.Items.Add(moviename.Item("MOVIENAME"))
+                Invoke(Sub() ListBox3.Items.Add(moviename.Item("MOVIENAME")))
+                Invoke(Sub() ListBox2.Items.Add(moviename.Item("MOVIENAME")))
 
             End While
 
@@ -82,6 +83,8 @@ Public Class Form1
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            dbconnect.Close()
         End Try
     End Sub
 
@@ -96,7 +99,7 @@ Public Class Form1
         cmdList.CommandText = "SELECT DISTINCT TRACKNAME FROM musicdb WHERE MOVIENAME=@movie"
         ' With no film selected, Convert.ToString gives an empty string, which is what the
         ' start-up chain from BackgroundWorker1 passes.
-        cmdList.Parameters.AddWithValue("@movie", Convert.ToString(ListBox2.SelectedItem))
+        cmdList.Parameters.AddWithValue("@movie", Convert.ToString(Invoke(Function() ListBox2.SelectedItem)))
         Try
             dbconnect.Open()
             moviename = cmdList.ExecuteReader
@@ -104,7 +107,7 @@ Public Class Form1
             While moviename.Read
                 ' This appends without clearing. Callers clear ListBox1 before starting this
                 ' worker.
-                ListBox1.Items.Add(moviename.Item("TRACKNAME"))
+                Invoke(Sub() ListBox1.Items.Add(moviename.Item("TRACKNAME")))
             End While
 
             moviename.Close()
@@ -112,6 +115,8 @@ Public Class Form1
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            dbconnect.Close()
         End Try
     End Sub
 
@@ -126,7 +131,7 @@ Public Class Form1
         ' The lookup is by track name alone. When rows share a name, each row overwrites the URL
         ' and the last one read plays.
         cmdList.CommandText = "SELECT DISTINCT URL FROM musicdb WHERE TRACKNAME=@track"
-        cmdList.Parameters.AddWithValue("@track", Convert.ToString(ListBox1.SelectedItem))
+        cmdList.Parameters.AddWithValue("@track", Convert.ToString(Invoke(Function() ListBox1.SelectedItem)))
         Try
             dbconnect.Open()
             url = cmdList.ExecuteReader
@@ -140,6 +145,8 @@ Public Class Form1
 
         Catch ex As Exception
             MsgBox(ex.Message)
+        Finally
+            dbconnect.Close()
         End Try
 
     End Sub
@@ -170,6 +177,8 @@ Public Class Form1
             Catch ex As Exception
                 MsgBox(ex.Message)
                 ProgressPanel1.Visible = False
+            Finally
+                dbconnect.Close()
             End Try
 
         Catch ex As Exception
@@ -265,6 +274,8 @@ Public Class Form1
             Catch ex As Exception
                 MsgBox(ex.Message)
                 ProgressPanel1.Visible = False
+            Finally
+                dbconnect.Close()
             End Try
 
         Catch ex As Exception
@@ -278,12 +289,13 @@ Public Class Form1
 
 
     Private Sub SimpleButton3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton3.Click
+        ' A press while the films are still loading is dropped: the load under way finishes the
+        ' list, and RunWorkerAsync would throw InvalidOperationException on the busy worker.
+        If BackgroundWorker1.IsBusy Then Exit Sub
         TextEdit1.Text = ""
         ListBox1.Items.Clear()
         ListBox3.Items.Clear()
         ListBox2.Items.Clear()
-        ' BackgroundWorker1 must be idle here. Otherwise RunWorkerAsync throws
-        ' InvalidOperationException, and this handler has no Try.
         BackgroundWorker1.RunWorkerAsync()
 
     End Sub
@@ -317,6 +329,8 @@ Public Class Form1
                 dbconnect.Close()
             Catch ex As Exception
                 MsgBox(ex.Message)
+            Finally
+                dbconnect.Close()
             End Try
         Catch ex As Exception
 
@@ -340,7 +354,7 @@ Public Class Form1
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT * FROM musicdb WHERE MOVIENAME=@movie"
-            cmdList.Parameters.AddWithValue("@movie", Convert.ToString(ListBox2.SelectedItem))
+            cmdList.Parameters.AddWithValue("@movie", Convert.ToString(Invoke(Function() ListBox2.SelectedItem)))
             Dim ImageBinary As Byte()
             Try
                 dbconnect.Open()
@@ -353,13 +367,19 @@ Public Class Form1
                     ' long as the image lives.
                     Dim MS As New IO.MemoryStream(ImageBinary)
                     ' Set on the form's thread: this loop never stops, and an image set from the
-                    ' worker races the box's own painting.
-                    Invoke(Sub() PictureBox1.Image = System.Drawing.Image.FromStream(MS))
+                    ' worker races the box's own painting. The image it replaces is freed.
+                    Invoke(Sub()
+                               Dim shown As Image = PictureBox1.Image
+                               PictureBox1.Image = System.Drawing.Image.FromStream(MS)
+                               shown.Dispose()
+                           End Sub)
                 End While
                 poster.Close()
                 dbconnect.Close()
             Catch ex As Exception
 
+            Finally
+                dbconnect.Close()
             End Try
         Catch ex As Exception
 

@@ -116,6 +116,14 @@ Public Class FormTests
         TypeInto(f.TextEdit1, "sSE")
         Assert.Equal("SE", f.TextEdit1.Text)
         Assert.Equal({"DIL SE"}, Items(f.ListBox2))
+        ' Typing while the films are still loading.
+        Sql("INSERT INTO musicdb (MOVIENAME, TRACKNAME, URL) SELECT CONCAT('FILM ', seq), 'Title Song', 'u' FROM seq_1_to_1000")
+        f.SimpleButton3.PerformClick()
+        While f.BackgroundWorker1.IsBusy
+            f.TextEdit1.Text = If(f.TextEdit1.Text = "KH", "DIL", "KH")
+            Application.DoEvents()
+        End While
+        Assert.Equal(1004, f.ListBox3.Items.Count)
     End Sub
 
     <Fact>
@@ -131,9 +139,17 @@ Public Class FormTests
         ClickItem(f.ListBox2, "DIL SE")
         Assert.Equal({"Chaiyya"}, Items(f.ListBox1))
         Assert.Equal(DBollybox.My.Resources.collage.Size, f.PictureBox1.Image.Size)
+        ' The poster keeps being read while the film stays picked.
+        Dim later = Now.AddSeconds(3)
+        WaitFor(Function() Now > later)
         ClickItem(f.ListBox2, "KHILADI")
         Assert.Equal({"Dance Mix", "Title Song"}, Items(f.ListBox1))
         Assert.True(WaitFor(Function() f.PictureBox1.Image.Size = New Size(3, 2)))
+        ' Each new read of the poster replaces the image shown before and frees it.
+        Dim shown = f.PictureBox1.Image
+        Assert.True(WaitFor(Function() f.PictureBox1.Image IsNot shown))
+        Assert.ThrowsAny(Of ArgumentException)(Function() shown.Width)
+        Assert.Empty(boxes)
     End Sub
 
     <Fact>
@@ -169,6 +185,8 @@ Public Class FormTests
         ClickItem(f.ListBox2, "KHILADI")
         f.TextEdit1.Text = "KH"
         AddTrack("DIL SE", "Chaiyya")
+        f.SimpleButton3.PerformClick()
+        ' A second press while the films are still loading.
         f.SimpleButton3.PerformClick()
         Assert.True(WaitFor(Function() Idle(f) AndAlso f.ListBox2.Items.Count = 2))
         Assert.Equal("", f.TextEdit1.Text)
