@@ -91,7 +91,7 @@ Public Class Form1
     Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         ProgressPanel1.Visible = True
 
-        Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, moviename As MySqlDataReader
+        Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, trackname As MySqlDataReader
 
         dbconnect = New MySqlConnection(My.Settings.ConnectionString)
         cmdList.Connection = dbconnect
@@ -102,15 +102,15 @@ Public Class Form1
         cmdList.Parameters.AddWithValue("@movie", Convert.ToString(Invoke(Function() ListBox2.SelectedItem)))
         Try
             dbconnect.Open()
-            moviename = cmdList.ExecuteReader
+            trackname = cmdList.ExecuteReader
 
-            While moviename.Read
+            While trackname.Read
                 ' This appends without clearing. Callers clear ListBox1 before starting this
                 ' worker.
-                Invoke(Sub() ListBox1.Items.Add(moviename.Item("TRACKNAME")))
+                Invoke(Sub() ListBox1.Items.Add(trackname.Item("TRACKNAME")))
             End While
 
-            moviename.Close()
+            trackname.Close()
             dbconnect.Close()
 
         Catch ex As Exception
