@@ -25,15 +25,15 @@ Public Class Form1
         ' Any failure here, such as no network, is swallowed so that start-up still continues.
         Try
             Dim path As String = Application.StartupPath & "/version.txt"
-            Dim v As String = My.Application.Info.Version.ToString
+            Dim currentVersion As String = My.Application.Info.Version.ToString
             If My.Computer.FileSystem.FileExists(path) Then
                 ' DownloadFile does not overwrite by default and throws if the file exists, so the
                 ' old copy is removed first.
                 My.Computer.FileSystem.DeleteFile(path)
             End If
             My.Computer.Network.DownloadFile("https://downloads.example/BollyBoxHD/version.txt", path)
-            Dim v1 As String = My.Computer.FileSystem.ReadAllText(path)
-            If Not v = v1 Then
+            Dim latestVersion As String = My.Computer.FileSystem.ReadAllText(path)
+            If Not currentVersion = latestVersion Then
                 MsgBox("A new version Of BollyBox HD is available and ready to download.")
                 Process.Start("https://downloads.example/BollyBoxHD/BollyBox%20HD.msi")
             Else
