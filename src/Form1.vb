@@ -54,9 +54,8 @@ Public Class Form1
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker1.DoWork
-        Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, moviename As MySqlDataReader
+        Dim dbconnect As New MySqlConnection(My.Settings.ConnectionString), cmdList As New MySqlCommand, moviename As MySqlDataReader
 
-        dbconnect = New MySqlConnection(My.Settings.ConnectionString)
         cmdList.Connection = dbconnect
 
         ' DISTINCT is needed because the table has one row per track, so each film would otherwise
@@ -91,9 +90,8 @@ Public Class Form1
     Private Sub BackgroundWorker2_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker2.DoWork
         ProgressPanel1.Visible = True
 
-        Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, trackname As MySqlDataReader
+        Dim dbconnect As New MySqlConnection(My.Settings.ConnectionString), cmdList As New MySqlCommand, trackname As MySqlDataReader
 
-        dbconnect = New MySqlConnection(My.Settings.ConnectionString)
         cmdList.Connection = dbconnect
 
         cmdList.CommandText = "SELECT DISTINCT TRACKNAME FROM musicdb WHERE MOVIENAME=@movie"
@@ -123,9 +121,8 @@ Public Class Form1
     Private Sub BackgroundWorker3_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker3.DoWork
         ProgressPanel1.Visible = True
 
-        Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, url As MySqlDataReader
+        Dim dbconnect As New MySqlConnection(My.Settings.ConnectionString), cmdList As New MySqlCommand, url As MySqlDataReader
 
-        dbconnect = New MySqlConnection(My.Settings.ConnectionString)
         cmdList.Connection = dbconnect
 
         ' The lookup is by track name alone. When rows share a name, each row overwrites the URL
@@ -153,9 +150,8 @@ Public Class Form1
 
     Private Sub SimpleButton1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton1.Click
         Try
-            Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, url As MySqlDataReader
+            Dim dbconnect As New MySqlConnection(My.Settings.ConnectionString), cmdList As New MySqlCommand, url As MySqlDataReader
 
-            dbconnect = New MySqlConnection(My.Settings.ConnectionString)
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT DISTINCT URL FROM musicdb WHERE TRACKNAME=@track"
@@ -243,9 +239,8 @@ Public Class Form1
 
     Private Sub SimpleButton2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SimpleButton2.Click
         Try
-            Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, url As MySqlDataReader
+            Dim dbconnect As New MySqlConnection(My.Settings.ConnectionString), cmdList As New MySqlCommand, url As MySqlDataReader
 
-            dbconnect = New MySqlConnection(My.Settings.ConnectionString)
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT DISTINCT URL FROM musicdb WHERE TRACKNAME=@track"
@@ -313,8 +308,7 @@ Public Class Form1
 
     Private Sub BackgroundWorker4_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles BackgroundWorker4.DoWork
         Try
-            Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, last As MySqlDataReader
-            dbconnect = New MySqlConnection(My.Settings.ConnectionString)
+            Dim dbconnect As New MySqlConnection(My.Settings.ConnectionString), cmdList As New MySqlCommand, last As MySqlDataReader
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT DA FROM musicdb WHERE DA IN ( SELECT MAX(ID) FROM musicdb GROUP BY ID)"
@@ -349,8 +343,7 @@ Public Class Form1
     Private Sub getposter_DoWork(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles getposter.DoWork
         Try
 
-            Dim dbconnect As New MySqlConnection, cmdList As New MySqlCommand, poster As MySqlDataReader
-            dbconnect = New MySqlConnection(My.Settings.ConnectionString)
+            Dim dbconnect As New MySqlConnection(My.Settings.ConnectionString), cmdList As New MySqlCommand, poster As MySqlDataReader
             cmdList.Connection = dbconnect
 
             cmdList.CommandText = "SELECT * FROM musicdb WHERE MOVIENAME=@movie"
