@@ -65,15 +65,19 @@ Public Class Form1
             dbconnect.Open()
             moviename = cmdList.ExecuteReader
 
-            Invoke(Sub() ListBox1.Items.Clear())
-            Invoke(Sub() ListBox2.Items.Clear())
-            Invoke(Sub() ListBox3.Items.Clear())
+            Invoke(Sub()
+                       ListBox1.Items.Clear()
+                       ListBox2.Items.Clear()
+                       ListBox3.Items.Clear()
+                   End Sub)
 
             While moviename.Read
                 ' ListBox3 is hidden and keeps the full list that the search box filters into
                 ' ListBox2.
-                Invoke(Sub() ListBox3.Items.Add(moviename.Item("MOVIENAME")))
-                Invoke(Sub() ListBox2.Items.Add(moviename.Item("MOVIENAME")))
+                Invoke(Sub()
+                           ListBox3.Items.Add(moviename.Item("MOVIENAME"))
+                           ListBox2.Items.Add(moviename.Item("MOVIENAME"))
+                       End Sub)
 
             End While
 
